@@ -1,0 +1,7 @@
+Namespace ASP
+
+    <CompilerGlobalScope()>
+    Public Class global_asax
+        Inherits Global.System.Web.HttpApplication
+    End Class
+End Namespace
