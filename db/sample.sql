@@ -2,7 +2,7 @@
 INSERT INTO Hospital VALUES ('City General Hospital', '12 Main Road', '', 'North Block', 'Chennai', 0, 20);
 
 INSERT INTO MultiHospital VALUES
-    ('MH1', 'City General Hospital', 'Ward A', '', NULL, NULL),
+    ('MH1', 'City Main Campus', 'Ward A', '', NULL, NULL),
     ('MH2', 'Lake View Hospital', '4 Lake Road', 'Madurai', NULL, NULL);
 
 INSERT INTO Outlet VALUES
@@ -17,7 +17,7 @@ INSERT INTO Users VALUES
 
 -- ADMIN is listed for OU2 but marked for it in module PH only, not IT.
 INSERT INTO UserOutlet VALUES
-    ('ADMIN', 'OU1', 'IT'), ('ADMIN', 'OU2', 'PH'), ('ADMIN', 'OU3', 'IT'),
+    ('ADMIN', 'OU1', 'IT'), ('ADMIN', 'OU2', 'PH'), ('ADMIN', 'OU3', 'IT'), ('ADMIN', 'OU4', 'IT'),
     ('CLERK', 'OU4', 'IT');
 
 INSERT INTO Module VALUES ('IT', 'Indent Management'), ('PH', 'Pharmacy');

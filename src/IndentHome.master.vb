@@ -144,7 +144,7 @@ Public Class IndentHomeMaster
             If hidoutCode.Value.Trim <> "" Then
                 OutName = dtIndentOut.Select("OU_CODE='" + hidoutCode.Value + "'")(0).Item("OUC_DESC")
                 DdlOutLet.SelectedValue = hidoutCode.Value
-                lbloutletName.InnerText = OutName
+                lbloutletName.InnerText = OutName.ToString.ToUpper
             End If
         Else
             lbloutletName.InnerText = "Select An Outlet"
@@ -450,7 +450,9 @@ Public Class IndentHomeMaster
             OutLetDetails = New IndentBLL().GetOutletList(DdlHospital.SelectedValue, Session("UserCode"), "")
 
             ' This rebind resets the outlet choice to the "--Select--" placeholder for the new
-            ' hospital, in the same way as LoadOutLets.
+            ' hospital, in the same way as LoadOutLets. The session outlet that Load selected is
+            ' dropped first, as it need not be in the new hospital's list.
+            DdlOutLet.SelectedValue = Nothing
             DdlOutLet.DataSource = OutLetDetails
             DdlOutLet.DataTextField = "OUC_DESC"
             DdlOutLet.DataValueField = "OU_Code"

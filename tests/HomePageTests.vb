@@ -49,7 +49,7 @@ Public Class HomePageTests
     <Fact>
     Public Async Function PickersListTheUsersHospitalsAndTheSessionHospitalsOutlets() As Task
         Dim Html = Await HomePageOf("ADMIN", "admin123")
-        Assert.Matches("<select name=""ctl00\$DdlHospital""[^>]*>\s*<option selected=""selected"" value=""MH1"">City General Hospital</option>\s*<option value=""MH2"">Lake View Hospital</option>\s*</select>", Html)
+        Assert.Matches("<select name=""ctl00\$DdlHospital""[^>]*>\s*<option selected=""selected"" value=""MH1"">City Main Campus</option>\s*<option value=""MH2"">Lake View Hospital</option>\s*</select>", Html)
         Assert.Matches("<select name=""ctl00\$DdlOutLet""[^>]*>\s*<option value=""0"">--Select--</option>\s*<option value=""OU1"">Main Store</option>\s*<option value=""OU2"">Pharmacy Store</option>\s*</select>", Html)
     End Function
 

@@ -694,5 +694,11 @@ Namespace ASP
             Me.SetStringResourcePointer(indent_indenthome_master.__stringResource, 0)
             Me.__BuildControlTree(Me)
         End Sub
+
+        Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
+            Get
+                Return False
+            End Get
+        End Property
     End Class
 End Namespace
