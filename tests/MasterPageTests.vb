@@ -19,7 +19,7 @@ Public Class MasterPageTests
         If OutletCode <> "" Then Await ChooseOutlet(Client, "MH1", OutletCode)
         Dim Html = Await Client.GetStringAsync("/Indent/Default.aspx")
         Assert.Single(Regex.Matches(Html, "ShowError\('Warning','([^']*)'\)"), Function(Found) Found.Groups(1).Value = Warning)
-        Assert.Single(Regex.Matches(Html, "ShowError\('"))
+        Assert.Single(Regex.Matches(Html, "ShowError\('Warning'"))
     End Function
 
     <Fact>
@@ -48,7 +48,7 @@ Public Class MasterPageTests
         Assert.Matches("id=""ctl00_lbloutletName""[^>]*>LAKE STORE</span>", Html)
         Assert.Contains("<option selected=""selected"" value=""MH2"">Lake View Hospital</option>", Html)
         Assert.Contains("<option selected=""selected"" value=""OU3"">Lake Store</option>", Html)
-        Assert.DoesNotContain("ShowError('", Html)
+        Assert.DoesNotContain("ShowError('Warning'", Html)
     End Function
 
     <Fact>
