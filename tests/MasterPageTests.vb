@@ -1,11 +1,5 @@
 Public Class MasterPageTests
 
-    Private Shared Async Function LoggedIn(ByVal UserCode As String, ByVal Password As String) As Task(Of HttpClient)
-        Dim Client = NewClient()
-        Await PostLogin(Client, UserCode, Password)
-        Return Client
-    End Function
-
     Private Shared Async Function ChooseOutlet(ByVal Client As HttpClient, ByVal HoCode As String, ByVal OutletCode As String) As Task
         Await Client.GetStringAsync("/Indent/SetOutlet.ashx?HoCode=" & HoCode & "&OutletCode=" & OutletCode)
     End Function

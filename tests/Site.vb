@@ -16,6 +16,13 @@ Public Module Site
         Return Await Client.PostAsync("/Login.ashx", New FormUrlEncodedContent(New Dictionary(Of String, String) From {{"UserCode", UserCode}, {"Password", Password}}))
     End Function
 
+    ''' <summary>A client whose session is logged in as the user.</summary>
+    Public Async Function LoggedIn(ByVal UserCode As String, ByVal Password As String) As Task(Of HttpClient)
+        Dim Client = NewClient()
+        Await PostLogin(Client, UserCode, Password)
+        Return Client
+    End Function
+
     ''' <summary>The Indent home page as the user sees it after logging in.</summary>
     Public Async Function HomePageOf(ByVal UserCode As String, ByVal Password As String) As Task(Of String)
         Return Await (Await PostLogin(NewClient(), UserCode, Password)).Content.ReadAsStringAsync()

@@ -19,8 +19,7 @@ Public Class UserControlTests
 
     <Fact>
     Public Async Function LockPanelChecksThePasswordOfTheSessionsUser() As Task
-        Dim Client = NewClient()
-        Await PostLogin(Client, "ADMIN", "admin123")
+        Dim Client = Await LoggedIn("ADMIN", "admin123")
         For Each Check In {({"admin123", "OK"}), ({"wrong", "Invalid user code or password."}), ({"", "Enter the password."})}
             Dim Response = Await Client.PostAsync("/Login.ashx?Lock=1", New FormUrlEncodedContent(New Dictionary(Of String, String) From {{"Password", Check(0)}}))
             Assert.Equal(Check(1), Await Response.Content.ReadAsStringAsync())
