@@ -100,9 +100,14 @@ Public Class IndentHomeMaster
 
                     Dim dtIndentOut As DataTable = New IndentBLL().GetOutletList(Session("HoCode"), Session("UserCode"), "")
                     Dim OutName = ""
-                    OutName = dtIndentOut.Select("OU_CODE='" + hidoutCode.Value + "'")(0).Item("OUC_DESC")
-                    DdlOutLet.SelectedValue = hidoutCode.Value
-                    lbloutletName.InnerText = OutName.ToString.ToUpper
+                    Dim drOutlets() As DataRow = dtIndentOut.Select("OU_CODE='" + hidoutCode.Value + "'")
+                    ' An outlet that is not the hospital's is left unselected; the rights check below
+                    ' then warns of it.
+                    If drOutlets.Length > 0 Then
+                        OutName = drOutlets(0).Item("OUC_DESC")
+                        DdlOutLet.SelectedValue = hidoutCode.Value
+                        lbloutletName.InnerText = OutName.ToString.ToUpper
+                    End If
                 Else
                     lbloutletName.InnerText = "Select An Outlet"
                     RunScript("ShowError('Warning','Select An Outlet');", False)
@@ -141,9 +146,12 @@ Public Class IndentHomeMaster
 
             Dim dtIndentOut As DataTable = New IndentBLL().GetOutletList(Session("HoCode"), Session("UserCode"), "")
             Dim OutName = ""
-            If hidoutCode.Value.Trim <> "" Then
-                OutName = dtIndentOut.Select("OU_CODE='" + hidoutCode.Value + "'")(0).Item("OUC_DESC")
-                DdlOutLet.SelectedValue = hidoutCode.Value
+            Dim drOutlets() As DataRow = dtIndentOut.Select("OU_CODE='" + hidoutCode.Value + "'")
+            ' After a hospital change the session outlet need not be the session hospital's, nor in
+            ' the list rebound for the hospital posted in DdlHospital.
+            If hidoutCode.Value.Trim <> "" AndAlso drOutlets.Length > 0 Then
+                OutName = drOutlets(0).Item("OUC_DESC")
+                If Not IsNothing(DdlOutLet.Items.FindByValue(hidoutCode.Value)) Then DdlOutLet.SelectedValue = hidoutCode.Value
                 lbloutletName.InnerText = OutName.ToString.ToUpper
             End If
         Else
@@ -366,11 +374,12 @@ Public Class IndentHomeMaster
 
             If CurGroup > 0 Then
                 strMenus.AppendLine("</article>")
+                strMenus.AppendLine("</div>")
             End If
             If dtMenuData.Rows.Count > 0 Then
                 menuContainer.InnerHtml = strMenus.ToString
             Else
-                menuContainer.InnerHtml = "<div style='margin-top:10px;padding-left:10px;font-size:12px;'>There is no menu available for you. You have no rights !<div>"
+                menuContainer.InnerHtml = "<div style='margin-top:10px;padding-left:10px;font-size:12px;'>There is no menu available for you. You have no rights !</div>"
             End If
 
             ' On an exception this is not reached, so the toolbar keeps no buttons from this call.
@@ -435,13 +444,14 @@ Public Class IndentHomeMaster
     Protected Sub DdlHospital_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DdlHospital.SelectedIndexChanged
         Try
 
-            ' Only HoName goes into session here; Session HoCode is not changed by this handler.
+            ' The chosen hospital becomes the session's, its code and its name.
             hidmhCode.Value = DdlHospital.SelectedValue
 
             Dim dtMHospitalCode As DataTable = New IndentBLL().GetMultiHospitalList("", "", "")
             If hidmhCode.Value.Trim <> "" Then
                 Dim HoName As String = dtMHospitalCode.Select("MH_CODE='" + hidmhCode.Value + "'")(0).Item("MHC_DESC")
                 Session("HoName") = HoName
+                Session("HoCode") = hidmhCode.Value
                 DdlHospital.SelectedValue = hidmhCode.Value
                 lblMultiHospName.InnerText = HoName
             End If
@@ -450,9 +460,7 @@ Public Class IndentHomeMaster
             OutLetDetails = New IndentBLL().GetOutletList(DdlHospital.SelectedValue, Session("UserCode"), "")
 
             ' This rebind resets the outlet choice to the "--Select--" placeholder for the new
-            ' hospital, in the same way as LoadOutLets. The session outlet that Load selected is
-            ' dropped first, as it need not be in the new hospital's list.
-            DdlOutLet.SelectedValue = Nothing
+            ' hospital, in the same way as LoadOutLets.
             DdlOutLet.DataSource = OutLetDetails
             DdlOutLet.DataTextField = "OUC_DESC"
             DdlOutLet.DataValueField = "OU_Code"

@@ -17,7 +17,7 @@ Public Class MasterPageTests
     End Function
 
     <Fact>
-    Public Async Function ChangingTheHospitalRebindsItsOutletsAndNamesIt() As Task
+    Public Async Function ChangingTheHospitalRebindsItsOutletsAndMakesItTheSessions() As Task
         Dim Client = Await LoggedIn("ADMIN", "admin123")
         Await ChooseOutlet(Client, "MH1", "OU1")
         Dim Html = Await Client.GetStringAsync("/Indent/Default.aspx")
@@ -32,6 +32,10 @@ Public Class MasterPageTests
         Dim Delta = Await (Await Client.SendAsync(Request)).Content.ReadAsStringAsync()
         Assert.Matches("<select name=""ctl00\$DdlOutLet""[^>]*>\s*<option value=""0"">--Select--</option>\s*<option value=""OU4"">Lake Pharmacy</option>\s*<option value=""OU3"">Lake Store</option>\s*</select>", Delta)
         Assert.Matches("id=""ctl00_lblMultiHospName""[^>]*>Lake View Hospital</span>", Delta)
+        ' The session outlet OU1 is not one of the new hospital's outlets.
+        Html = Await Client.GetStringAsync("/Indent/Default.aspx")
+        Assert.Contains("<option selected=""selected"" value=""MH2"">Lake View Hospital</option>", Html)
+        Assert.Single(Regex.Matches(Html, "ShowError\('Warning','User have no rights for the Selected outlet'\)"))
     End Function
 
     <Fact>
