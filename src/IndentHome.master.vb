@@ -208,7 +208,7 @@ Public Class IndentHomeMaster
 
 
         ' The alert control's ping interval comes from the hospital's login validity interval.
-        CType(alert1, Alerts).PingInterval = objHospitalDto.UserLoginValidityIntervel
+        alert1.PingInterval = objHospitalDto.UserLoginValidityIntervel
 
         ' A central hospital shows the name and address of the session's multi-hospital (HoCode)
         ' instead of its own.
@@ -341,9 +341,9 @@ Public Class IndentHomeMaster
                 ' "Indent.aspx", menu 5, group 2 and module IT this builds
                 ' "Indent.aspx?Nsubmenuid=5&Submenuid=2&Module=IT".
                 If drMenu("MenuUrl").ToString.IndexOf("?") > -1 Then
-                    strMenuUrl = drMenu("MenuUrl") & ("&")
+                    strMenuUrl = drMenu("MenuUrl") & "&"
                 Else
-                    strMenuUrl = drMenu("MenuUrl") & ("?")
+                    strMenuUrl = drMenu("MenuUrl") & "?"
                 End If
                 strMenuUrl = strMenuUrl & "Nsubmenuid=" & drMenu("MenuId")
                 ' Code is only added for a ReportCode above zero.
@@ -383,7 +383,7 @@ Public Class IndentHomeMaster
             End If
 
             ' On an exception this is not reached, so the toolbar keeps no buttons from this call.
-            CType(ToolBar1, UIComponents_ToolBar).ToolButtonList = lstToolButtons
+            ToolBar1.ToolButtonList = lstToolButtons
 
             Return True
         Catch ex As Exception
@@ -429,7 +429,7 @@ Public Class IndentHomeMaster
                     strMenuUrl = drMenu("MenuUrl")
                     ' The first item gets SelectedMenu, data-index counts from 0, and captions are
                     ' cut to 38 characters.
-                    strMenus.AppendLine("<li><a href='" & String.Concat(strMenuUrl) & "'  id='" & drMenu("MenuId") & "' " & IIf(indexCount = 0, "class='SelectedMenu'", "") & " data-index='" & indexCount & "'>" & Mid(drMenu("MenuName").ToString, 1, 38) & "</a></li>")
+                    strMenus.AppendLine("<li><a href='" & strMenuUrl & "'  id='" & drMenu("MenuId") & "' " & IIf(indexCount = 0, "class='SelectedMenu'", "") & " data-index='" & indexCount & "'>" & Mid(drMenu("MenuName").ToString, 1, 38) & "</a></li>")
                     indexCount = indexCount + 1
                 Next
                 DivTopMenu.InnerHtml = strMenus.ToString
