@@ -194,7 +194,7 @@ Public Class IndentHomeMaster
 
     Private Sub FillHospitalInfo()
         Dim objDoctorBLL As New DoctorBLL, objDoctorDTO As New DoctorDto
-        Dim dtSpe As System.Data.DataTable
+        Dim dtModule As System.Data.DataTable
         Dim objHospitalBLL As New HospitalBLL
         Dim objHospitalDto As New HospitalDto
         Dim objMultiHospitalBLL As New MultiHospitalBLL
@@ -286,10 +286,10 @@ Public Class IndentHomeMaster
 
         objMenuBLL = New MenuBLL()
         ' The module title is set only when a row exists and MODL_NAME is not null.
-        dtSpe = objMenuBLL.GetModuleName("IT")
-        If dtSpe.Rows.Count > 0 Then
-            If Not IsDBNull(dtSpe.Rows(0).Item("MODL_NAME")) Then
-                lblModuleTitle.InnerText = dtSpe.Rows(0).Item("MODL_NAME")
+        dtModule = objMenuBLL.GetModuleName("IT")
+        If dtModule.Rows.Count > 0 Then
+            If Not IsDBNull(dtModule.Rows(0).Item("MODL_NAME")) Then
+                lblModuleTitle.InnerText = dtModule.Rows(0).Item("MODL_NAME")
             End If
         End If
 
